@@ -31,9 +31,8 @@ Module EzCal_Sub
     Public bEzCal_ReCal As Boolean
     'EzCalMain==================================================================
     Public Sub EzCal_Main()
-        ' Attaches to the running AutoCAD instance. GetObject with no path fails when no instance
-        ' is running.
-        AcadApp = GetObject(, "AutoCAD.Application")
+        ' Attaches to the AutoCAD instance that runs this plug-in.
+        AcadApp = Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication
         ThisDrawing = AcadApp.ActiveDocument
 
         sEzCal_SelectTextCont = ""

@@ -9,8 +9,8 @@ Module EzLandCoordtrans_Sub
         Dim sEzLand As String
 
 
-        ' Attaches to an AutoCAD that is already running; GetObject throws if none is.
-        AcadApp = GetObject(, "AutoCAD.Application")
+        ' Attaches to the AutoCAD that runs this plug-in.
+        AcadApp = Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication
         Thisdrawing = AcadApp.ActiveDocument
         sEzLand_TextCont = ""
         isLoop = True

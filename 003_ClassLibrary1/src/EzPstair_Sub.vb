@@ -23,9 +23,8 @@ Module EzPstair_Sub
     ''' bEzPstair_IsSFT. It repeats while a mode switch is requested, then writes the settings back.
     ''' </summary>
     Public Sub EzPstair_Main()
-        ' GetObject with an empty path attaches to the running AutoCAD instance and raises an
-        ' error if none is running.
-        AcadApp = GetObject(, "AutoCAD.Application")
+        ' Attaches to the AutoCAD instance that runs this plug-in.
+        AcadApp = Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication
         Thisdrawing = AcadApp.ActiveDocument
 
         ' Defaults kept when USERS5 is empty or has fewer fields than these settings.

@@ -36,7 +36,7 @@ Module EzUserLib_Sub
         Dim myform As EzUserLib
         Dim myresult As DialogResult
         Dim bSignal As Boolean = True
-        AcadApp = GetObject(, "AutoCAD.Application")
+        AcadApp = Autodesk.AutoCAD.ApplicationServices.Application.AcadApplication
         ' 創建當前激活的AUTOCAD文檔接口的實例
         Thisdrawing = AcadApp.ActiveDocument
 
