@@ -14,7 +14,7 @@ Partial Public Class EzUserLib
         ' to 50 and page 2 covers 51 to 100. Example: page 2, slot 3 gives sS1 & "53.wmf". The
         ' number is not zero-padded, and the page is taken as 1-based, so page 0 would give
         ' numbers from -49 to 0.
-        sS2$ = sS1$ & CStr((EzUserLib_Sub.igEzUserLibCurPage - 1) * 50 + iSeq) & ".wmf"
+        sS2$ = EzUtl_ChkFileBackSlash(sS1$ & CStr((EzUserLib_Sub.igEzUserLibCurPage - 1) * 50 + iSeq) & ".wmf")
 
         ' Image.FromFile keeps the .wmf file open while the loaded Image is in use, so a shown
         ' file cannot be replaced or deleted meanwhile. A file that exists but cannot be
@@ -435,6 +435,24 @@ Partial Public Class EzUserLib
         PictureBox49.Image = Nothing
         PictureBox50.Image = Nothing
 
+    End Sub
+
+    ''' <summary>
+    ''' Picks the layout by the category count from ez.ini: up to 10 categories take one row of
+    ''' buttons, up to 20 two, up to 30 three, and more four.
+    ''' </summary>
+    Private Sub Layout_main()
+        Select Case igEzUserLibTotCatNum
+            Case Is <= 10
+                Layout_10()
+                Me.Height = iEzUserLibHeigh_1
+            Case Is <= 20
+                Layout_20()
+            Case Is <= 30
+                Layout_30()
+            Case Else
+                Layout_40()
+        End Select
     End Sub
 
     ''' <summary>

@@ -71,6 +71,25 @@ Partial Public Class EzUserLib
         TextBox2.Text = igEzUserLibInsSca
     End Sub
 
+    Private Sub SwitchCat()
+        ' The category highlight is updated first so TextBox1 shows the new category name before images
+        ' and layer are refreshed.
+        Call DispButtonColor()
+        Call ClearImage()
+        ' The page goes back to 1 before DispImage so a newly chosen category always opens on its first
+        ' page.
+        igEzUserLibCurPage = 1
+        Call DispImage()
+        igEzUserLibImage_Click_Now = 1
+        ' Pre is set to 0 so the Pre <> Now test in Image_ClickChange passes and slot 1 is painted as
+        ' selected even when slot 1 was already the selection; 0 matches no PictureBox, so that call
+        ' resets no earlier highlight.
+        igEzUserLibImage_Click_Pre = 0
+        Call Image_ClickChange()
+        ' Runs last because the default insertion layer depends on the category just chosen.
+        Call InsLayerSetting()
+    End Sub
+
     Private Sub EzUserLib_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The order matters. Category names are read before they are written to the buttons. The
         ' button colours come after that, because DispButtonColor also copies the current name

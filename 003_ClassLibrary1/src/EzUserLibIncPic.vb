@@ -20,7 +20,7 @@ Public Class EzUserLibIncPic
         Else
             sPath = sgEzUserLibPath & "\usrlib" & igEzUserLibCurCatNum & "\ezu" & igEzUserLibCurCatNum & "-"
         End If
-        sFileName = sPath & (igEzUserLibCurPage - 1) * 50 + igEzUserLibImage_Click_Now & ".wmf"
+        sFileName = EzUtl_ChkFileBackSlash(sPath & (igEzUserLibCurPage - 1) * 50 + igEzUserLibImage_Click_Now & ".wmf")
 
         If bgEzFile_FileExist(sFileName) = True Then
             Me.PictureBox1.Image = System.Drawing.Image.FromFile(sFileName)
