@@ -1,0 +1,31 @@
+Imports Autodesk.AutoCAD.Interop.Common
+Imports AcadApplication = Autodesk.AutoCAD.ApplicationServices.Application
+
+''' <summary>J13: pasted "parcel point x y" lines become labelled, closed parcels.</summary>
+Public Class EzLandCoordtransTests
+    <Fact>
+    Public Sub TwoParcelsGetLabelsClosedBoundariesAndNamesScaledByUserI2()
+        LoadWithIni()
+        OpenDrawing()
+        AcadApplication.SetSystemVariable("USERI2", 1)
+        RunCommand("EZLANDCOORDTRANS", "",
+            Dialog(Of EzLandCoordtrans)(
+            Sub(f)
+                f.TextBox1.Text = String.Join(vbCrLf, "11 1 0 0", "11 2 10 0", "11 3 10 10", "12 1 20 20", "12 2 30 20", "12 9 3A 40", "12 3 20 30")
+                f.Button1.PerformClick()
+            End Sub),
+            Dialog(Of EzLandCoordtrans)(Sub(f) f.Close()))
+
+        Dim lines = Entities().OfType(Of AcadLine)().Select(Function(l) String.Join(" ", l.StartPoint.Take(2).Concat(l.EndPoint.Take(2)))).ToList()
+        Assert.Equal({"0 0 1000 0", "1000 0 1000 1000", "1000 1000 0 0", "2000 2000 3000 2000", "3000 2000 2000 3000", "2000 3000 2000 2000"}, lines)
+        Dim texts = Entities().OfType(Of AcadText)().ToList()
+        Dim TextAt = Function(s As String) texts.Where(Function(t) t.TextString = s).Select(Function(t) Math.Round(t.InsertionPoint(0), 1) & "," & Math.Round(t.InsertionPoint(1), 1)).ToList()
+        ' TEXTSIZE 2.5 is taken as 2, so the point number and coordinates stand 3 and 6 below.
+        Assert.Contains("1000,0", TextAt("11"))
+        Assert.Contains("1000,-3", TextAt("2"))
+        Assert.Equal({"1000,-6"}, TextAt("(10,0)"))
+        Assert.Contains("666.7,333.3", TextAt("11"))
+        Assert.Contains("2333.3,2333.3", TextAt("12"))
+        Assert.Empty(TextAt("9"))
+    End Sub
+End Class
