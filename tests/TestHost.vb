@@ -53,7 +53,8 @@ Module TestHost
     ''' </summary>
     Function RunCommand(ByVal sCommand As String, ByVal sInput As String, ParamArray dialogs() As Action(Of Form)) As String
         Dim pending As New Queue(Of Action(Of Form))(dialogs)
-        Dim seen As New List(Of Form)
+        ' A form that a failed run left open is not one of this command's dialogs.
+        Dim seen As New List(Of Form)(Application.OpenForms.Cast(Of Form)())
         Dim failure As Exception = Nothing
         Dim output As New StringWriter()
         Dim console0 = Console.Out
