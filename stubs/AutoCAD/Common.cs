@@ -9,7 +9,7 @@ using Autodesk.AutoCAD.StandIn;
 
 namespace Autodesk.AutoCAD.Interop.Common
 {
-    public enum AcCoordinateSystem { acWorld, acUCS, acDisplayDCS, acPaperSpaceDCS, acOCS }
+    public enum AcCoordinateSystem { acWorld, acUCS }
 
     public interface IAcadObject
     {
@@ -198,7 +198,6 @@ namespace Autodesk.AutoCAD.Interop.Common
         }
 
         public string ObjectName => "AcDbBlockTableRecord";
-        public int Count => Entities.Count;
         public AcadEntity Item(object Index) => Entities[Convert.ToInt32(Index)];
         public IEnumerator GetEnumerator() => Entities.ToList().GetEnumerator();
         public void Delete() => throw new InvalidOperationException("a drawing's spaces cannot be deleted");

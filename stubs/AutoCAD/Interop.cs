@@ -60,9 +60,7 @@ namespace Autodesk.AutoCAD.Interop
 
         public int Count => drawing.SelectionSets.Count;
 
-        public AcadSelectionSet Item(object Index) => Index is string name
-            ? drawing.SelectionSets.First(s => s.Name.Equals(name, StringComparison.OrdinalIgnoreCase))
-            : drawing.SelectionSets[Convert.ToInt32(Index)];
+        public AcadSelectionSet Item(object Index) => drawing.SelectionSets[Convert.ToInt32(Index)];
 
         public AcadSelectionSet Add(string Name)
         {

@@ -24,12 +24,10 @@ namespace Autodesk.AutoCAD.ApplicationServices
         public static void SetSystemVariable(string name, object value) => DocumentManager.MdiActiveDocument.Drawing.SetVar(name, value);
     }
 
-    /// <summary>One document at a time: a new or opened drawing replaces the active one.</summary>
+    /// <summary>One document at a time: an opened drawing replaces the active one.</summary>
     public class DocumentCollection
     {
         public Document MdiActiveDocument { get; private set; } = new Document(new Drawing());
-
-        public Document Add(string templateFileName) => MdiActiveDocument = new Document(new Drawing());
 
         public Document Open(string fileName) => MdiActiveDocument = new Document(Drawing.Read(fileName));
     }
@@ -96,7 +94,7 @@ namespace Autodesk.AutoCAD.Runtime
 
 namespace Autodesk.AutoCAD.DatabaseServices
 {
-    public enum OpenMode { ForRead, ForWrite, ForNotify }
+    public enum OpenMode { ForRead, ForWrite }
 
     public struct ObjectId
     {
@@ -107,9 +105,8 @@ namespace Autodesk.AutoCAD.DatabaseServices
         public DBObject GetObject(OpenMode mode) => target;
     }
 
-    public abstract class DBObject : IDisposable
+    public abstract class DBObject
     {
-        public void Dispose() { }
     }
 
     public class Database : IDisposable
@@ -198,7 +195,7 @@ namespace Autodesk.AutoCAD.DatabaseServices
             Name = ((BlockTableRecord)blockTableRecord.GetObject(OpenMode.ForRead)).Name;
         }
 
-        public Geometry.Point3d Position { get; set; }
+        public Geometry.Point3d Position { get; }
         public string Name { get; }
         public Geometry.Scale3d ScaleFactors { get; set; } = new Geometry.Scale3d(1, 1, 1);
         public double Rotation { get; set; }
