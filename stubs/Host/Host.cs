@@ -32,6 +32,13 @@ public static class Host
 
     public static void Load(string path)
     {
+        // As AutoCAD does, the plug-in's dependencies are found beside it.
+        var folder = System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(path));
+        AppDomain.CurrentDomain.AssemblyResolve += (sender, e) =>
+        {
+            var file = System.IO.Path.Combine(folder, new AssemblyName(e.Name).Name + ".dll");
+            return System.IO.File.Exists(file) ? Assembly.LoadFrom(file) : null;
+        };
         foreach (var type in Assembly.LoadFrom(path).GetExportedTypes())
         {
             foreach (var method in type.GetMethods())
