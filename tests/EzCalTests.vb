@@ -11,7 +11,8 @@ Public Class EzCalTests
                     "TEXT 0 256 ByLayer 0 20 0 2.5 H12=7",
                     "TEXT 0 256 ByLayer 0 40 0 2.5 W 3.5m",
                     "LINE 0 256 ByLayer 0 0 0 1 1 0",
-                    "DIMROTATED 0 256 ByLayer 0 0 0 30 0 0 0 -5 0 0 12")
+                    "DIMROTATED 0 256 ByLayer 0 0 0 30 0 0 0 -5 0 0 12",
+                    "DIMROTATED 0 256 ByLayer 0 0 0 40 0 0 0 -5 0 0 L=12")
     End Sub
 
     Private Shared Sub SetOptions(ByVal f As EzCal, ByVal bRight As Boolean, ByVal bLeft As Boolean, ByVal bNumOnly As Boolean, ByVal bAdd As Boolean, ByVal bLf As Boolean)
@@ -33,13 +34,16 @@ Public Class EzCalTests
                 f.TextBox1.Text = "1.2.3+4"
                 f.Button1.PerformClick()
                 Assert.Equal("ERROR", f.TextBox2.Text)
+                f.TextBox1.Text = "1/0"
+                f.Button1.PerformClick()
+                Assert.Equal("ERROR", f.TextBox2.Text)
                 f.Button8.PerformClick()
             End Sub))
     End Sub
 
     <Fact>
     Public Sub PickedTextsAndDimensionsJoinTheExpressionAsTheOptionsShapeThem()
-        RunCommand("EZCAL", "1 2 6" & vbLf & "4 5" & vbLf,
+        RunCommand("EZCAL", "1 2 6 8" & vbLf & "4 5" & vbLf,
             Dialog(Of EzCal)(
             Sub(f)
                 f.TextBox1.Text = "1"
@@ -48,7 +52,7 @@ Public Class EzCalTests
             End Sub),
             Dialog(Of EzCal)(
             Sub(f)
-                Assert.Equal("1+12.5" & vbCrLf & "+2500" & vbCrLf, f.TextBox1.Text)
+                Assert.Equal("1+12.5" & vbCrLf & "+2500" & vbCrLf & "+0" & vbCrLf, f.TextBox1.Text)
                 f.TextBox1.Text = ""
                 SetOptions(f, False, True, True, False, True)
                 f.Button2.PerformClick()
@@ -112,7 +116,7 @@ Public Class EzCalTests
             End Sub),
             Dialog(Of EzCal)(Sub(f) f.Button8.PerformClick()))
         Assert.Equal("7", Entities()(0).TextString)
-        Assert.Equal(900, Entities()(1).Measurement, 6)
+        Assert.Equal("900", Entities()(1).TextOverride)
         Assert.Equal("8", Entities()(6).TextOverride)
     End Sub
 
@@ -121,6 +125,8 @@ Public Class EzCalTests
     <InlineData("2*(3+(4-1))", 12)>
     <InlineData("3x4", 12)>
     <InlineData("-5", -5)>
+    <InlineData("-(2+3)", -5)>
+    <InlineData(".5+1", 1.5)>
     Public Sub PrecedenceParenthesesAndXForTimes(ByVal sExpression As String, ByVal dExpected As Double)
         Assert.Equal(dExpected, EzCal_StrToVal(sExpression), 9)
     End Sub

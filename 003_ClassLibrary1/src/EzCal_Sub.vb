@@ -104,6 +104,7 @@ Module EzCal_Sub
                                 End If
                         End Select
                 End Select
+                .Dispose()
             End With
         Loop
         ' Releases the module's reference to the document once the loop ends.
@@ -117,6 +118,7 @@ Module EzCal_Sub
         Dim I As Integer
         Dim Len1 As Integer
         Dim MsgStr As String
+        On Error GoTo CalError
 
         Len1 = Len(S1)
         For I = 1 To Len1
@@ -191,10 +193,14 @@ Module EzCal_Sub
             RtValue = Val(EzCal_cal1(S1))
         Else
             ' Failure value. EzCal_StrVal compares against this exact literal to report ERROR, so
-            ' both places must change together.
+            ' it and CalError below must change together.
             RtValue = -987654321.123457#
         End If
         EzCal_StrToVal = RtValue
+        Exit Function
+CalError:
+        ' A calculation that fails, such as a division by zero, gives the failure value too.
+        EzCal_StrToVal = -987654321.123457#
     End Function
     '監測1======================================================================
     Private Function EzCal_Chk1(ByVal S1 As String) As Boolean
@@ -379,7 +385,7 @@ Module EzCal_Sub
         If Len1 > 0 Then
             CharV = Mid(S1, 1, 1)
             Select Case CharV
-                Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "V"
+                Case "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", ".", "V"
                     ' A leading operand gets "+" so that OPList(n) is always the operator in front
                     ' of TextList(n). The lists are filled in step.
                     S1 = "+" & S1
@@ -414,8 +420,10 @@ Module EzCal_Sub
 
             If TextListI = 1 Then
                 If Mid(TextList(1), 1, 1) = "V" Then
-                    ' The text after "V" is the slot index written by EzCal_StrToVal.
+                    ' The text after "V" is the slot index written by EzCal_StrToVal, and a "-" in
+                    ' front negates it, e.g. "-V1".
                     RtValue = CDec(dEzCal_Tmp_Value(Val(Mid(TextList(1), 2, Len(TextList(1)) - 1))))
+                    If OPList(1) = "-" Then RtValue = -RtValue
                 Else
                     Select Case OPList(1)
                         Case "+"
@@ -449,7 +457,8 @@ Module EzCal_Sub
                             OPList(I - 1) = "+"
                         Case "/"
                             ' Arithmetic runs in Decimal, and a zero divisor raises
-                            ' DivideByZeroException out of this function.
+                            ' DivideByZeroException, which EzCal_StrToVal turns into its failure
+                            ' value.
                             ValList(I) = CDec(ValList(I - 1)) / CDec(ValList(I))
                             OPList(I) = OPList(I - 1)
                             ValList(I - 1) = 0
@@ -942,14 +951,14 @@ Module EzCal_Sub
                     If TextP = EntP Then Flag1 = True
                 End If
                 If Flag1 And Str1 <> "" Then
-                    ' Text and MText get the new string. A dimension with an override gets the
-                    ' override replaced.
+                    ' Text and MText get the new string. A dimension gets it as its override,
+                    ' because its measurement is read-only.
                     If editEnt.ObjectName = "AcDbText" Or editEnt.ObjectName = "AcDbMText" Then
                         editEnt.TextString = Str1
                     ElseIf editEnt.TextOverride <> "" Then
                         editEnt.TextOverride = Str1
                     Else
-                        editEnt.Measurement = Val(Str1)
+                        editEnt.TextOverride = Str1
                     End If
                 End If
             Next
@@ -1050,7 +1059,7 @@ Module EzCal_Sub
                 Else
                     IsDimension = False
                     If editEnt.TextOverride <> "" Then
-                        tmpStr = ThisDrawing.Utility.RealToString(editEnt.TextOverride, AcUnits.acDecimal, iGDimDec)
+                        tmpStr = ThisDrawing.Utility.RealToString(Val(editEnt.TextOverride), AcUnits.acDecimal, iGDimDec)
                     Else
                         tmpStr = editEnt.Measurement
                     End If
@@ -1123,8 +1132,8 @@ Module EzCal_Sub
                 End If
 
                 ' Gives every term a leading sign so that terms can be concatenated. A lone sign
-                ' is dropped, a term starting with "*" or "/" is dropped, and an unsigned term
-                ' gets "+", e.g. "5" becomes "+5".
+                ' is dropped, a term starting with "*" or "/" is dropped, an empty term stays
+                ' empty, and an unsigned term gets "+", e.g. "5" becomes "+5".
                 If bEzCal_PreWithAdd Then
                     Select Case Mid(tmpStr, 1, 1)
                         Case "-"
@@ -1139,6 +1148,7 @@ Module EzCal_Sub
                             tmpStr = ""
                         Case "/"
                             tmpStr = ""
+                        Case ""
                         Case Else
                             tmpStr = "+" & tmpStr
                     End Select

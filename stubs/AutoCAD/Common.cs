@@ -27,7 +27,7 @@ namespace Autodesk.AutoCAD.Interop.Common
         public abstract string ObjectName { get; }
         public virtual string TextString { get => throw NotOf(); set => throw NotOf(); }
         public virtual string TextOverride { get => throw NotOf(); set => throw NotOf(); }
-        public virtual double Measurement { get => throw NotOf(); set => throw NotOf(); }
+        public virtual double Measurement => throw NotOf();
         internal abstract double[][] Points { get; }
         /// <summary>The fields of the file line after the layer, color and linetype.</summary>
         internal abstract string Data { get; }
@@ -120,16 +120,8 @@ namespace Autodesk.AutoCAD.Interop.Common
         internal override double[][] Points => new[] { ExtLine1Point, ExtLine2Point, DimLinePoint };
         double[] Direction => new[] { Math.Cos(Rotation), Math.Sin(Rotation), 0 };
 
-        /// <summary>Setting it moves the second origin along the rotation so that it measures the value.</summary>
-        public override double Measurement
-        {
-            get => Math.Abs(Along(ExtLine2Point) - Along(ExtLine1Point));
-            set
-            {
-                var shift = value - (Along(ExtLine2Point) - Along(ExtLine1Point));
-                for (var i = 0; i < 2; i++) ExtLine2Point[i] += Direction[i] * shift;
-            }
-        }
+        /// <summary>Read-only, as in AutoCAD: the distance between the origins along the rotation.</summary>
+        public override double Measurement => Math.Abs(Along(ExtLine2Point) - Along(ExtLine1Point));
 
         double Along(double[] p) => p[0] * Direction[0] + p[1] * Direction[1];
 
