@@ -39,6 +39,8 @@ Public Class EzPstairTests
                 f.Button2.PerformClick()
             End Sub))
         Assert.Equal(" 300, 250, 60, 60, 30, 5, 5, 8, 10, 9, 8,0, 1,1,0,0", AcadApplication.GetSystemVariable("USERS5"))
+        ' The next run after a cancel opens the default type 1.
+        RunCommand("EZPSTAIR", "", Dialog(Of EzPstair_3P)(Sub(f) f.Button2.PerformClick()))
     End Sub
 
     <Fact>

@@ -70,7 +70,8 @@ Module EzPstair_Sub
                     Case 9 : gEzPstair_HrHole = Val(sTmp)
                     Case 10 : iEzPstair_StepNo = Val(sTmp)
                     Case 11 : iEzPstair_StepNo2 = Val(sTmp)
-                    Case 12 : iEzPstair_Ptype = Val(sTmp)
+                    ' A type of 0, which a cancelled dialog writes, keeps the default type 1.
+                    Case 12 : If Val(sTmp) <> 0 Then iEzPstair_Ptype = Val(sTmp)
                     Case 13 : iEzPstair_3P = Val(sTmp)
                     Case 14
                         ' Only the exact text "1" counts as True. These flags are written without
@@ -114,7 +115,7 @@ Module EzPstair_Sub
                 Case 9 : gEzPstair_HrHole = Val(sTmp)
                 Case 10 : iEzPstair_StepNo = Val(sTmp)
                 Case 11 : iEzPstair_StepNo2 = Val(sTmp)
-                Case 12 : iEzPstair_Ptype = Val(sTmp)
+                Case 12 : If Val(sTmp) <> 0 Then iEzPstair_Ptype = Val(sTmp)
                 Case 13 : iEzPstair_3P = Val(sTmp)
                 Case 14
                     If sTmp = "1" Then
