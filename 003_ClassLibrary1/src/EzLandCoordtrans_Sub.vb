@@ -30,6 +30,7 @@ Module EzLandCoordtrans_Sub
                     Thisdrawing.Application.ZoomExtents()
                 End If
             End If
+            frm.Dispose()
             frm = Nothing
         Loop
 
@@ -99,7 +100,7 @@ Module EzLandCoordtrans_Sub
         Dim fN, fE As Double
         Dim fNT, fET As Double
         Dim poPt1(2), poPt2(2) As Double
-        Dim iTextSize As Integer
+        Dim iTextSize As Double
         Dim sString As String
         Dim bString As Boolean
         Dim iComma As Integer
@@ -115,8 +116,8 @@ Module EzLandCoordtrans_Sub
 
         Dim u As Object
         Dim strZ As Integer
-        ' USERI2 picks the scale: 1 gives 100, 2 gives 1000 and 3 gives 1. Any other value leaves
-        ' strZ at 0.
+        ' USERI2 picks the scale: 1 gives 100, 2 gives 1000 and 3 gives 1. Any other value, such
+        ' as the default 0, gives 100 as 1 does.
         u = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("useri2")
         If u = 1 Then
             strZ = 100
@@ -124,9 +125,10 @@ Module EzLandCoordtrans_Sub
             strZ = 1000
         ElseIf u = 3 Then
             strZ = 1
+        Else
+            strZ = 100
         End If
 
-        ' Stored as Integer, so a text size of 2.5 becomes 2.
         iTextSize = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("textsize")
         iLfCdm = Len(sS1)
         bString = False
@@ -240,23 +242,27 @@ Module EzLandCoordtrans_Sub
         Next
 
         If Len(sX) > 0 And Len(sY) > 0 And Len(sN) > 0 And Len(sE) > 0 Then
-            poPt1(0) = fN
-            poPt1(1) = fE
-            poPt1(2) = 0
-            oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, iTextSize)
-            oText.Update()
-            poPt1(1) = poPt1(1) - iTextSize * 1.5
-            oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, iTextSize)
-            oText.Update()
-            sXX = "(" & sN & "," & sE & ")"
-            poPt1(1) = poPt1(1) - iTextSize * 1.5
-            oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, iTextSize)
-            oText.Update()
-            bString = False
-            poPt2(0) = fN
-            poPt2(1) = fE
-            poPt2(2) = 0
-            EzDrawObj.gEz_NewLine(poTx, poPt2, 0, "", "")
+            ' Each record ends in CR, and its point was drawn in the loop, which then cleared
+            ' bString. The last point is drawn here only if that did not happen.
+            If bString = True Then
+                poPt1(0) = fN
+                poPt1(1) = fE
+                poPt1(2) = 0
+                oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, iTextSize)
+                oText.Update()
+                poPt1(1) = poPt1(1) - iTextSize * 1.5
+                oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, iTextSize)
+                oText.Update()
+                sXX = "(" & sN & "," & sE & ")"
+                poPt1(1) = poPt1(1) - iTextSize * 1.5
+                oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, iTextSize)
+                oText.Update()
+                bString = False
+                poPt2(0) = fN
+                poPt2(1) = fE
+                poPt2(2) = 0
+                EzDrawObj.gEz_NewLine(poTx, poPt2, 0, "", "")
+            End If
             ' Closes the last parcel back to its first point.
             EzDrawObj.gEz_NewLine(poTx, poTxt, 0, "", "")
             ' The last parcel has no following point to subtract, so the sums are divided
