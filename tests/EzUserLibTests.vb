@@ -135,7 +135,18 @@ Public Class EzUserLibTests
                 f.TextBox1.Text = ""
                 f.Button44.PerformClick()
             End Sub),
-            Dialog(Of EzUserLib)(Sub(f) f.Close()))
+            Dialog(Of EzUserLib)(
+            Sub(f)
+                f.Button14.PerformClick()
+                f.TextBox1.Text = "廚具"
+                f.Button44.PerformClick()
+            End Sub),
+            Dialog(Of EzUserLib)(
+            Sub(f)
+                ' Category 13 has no name, and 14 keeps its own.
+                Assert.Equal({"", "廚具"}, {f.Button13.Text, f.Button14.Text})
+                f.Close()
+            End Sub))
         Dim sNames = File.ReadAllLines(Path.Combine(sLib, "ezuserlibcat.txt"), Big5())
         Assert.Equal({"門窗五金", "衛浴"}, sNames.Take(2))
     End Sub

@@ -373,13 +373,19 @@ Partial Public Class EzUserLib
     End Sub
 
     ''' <summary>
-    ''' Drops the picture from all fifty boxes and leaves their background color unchanged. It
-    ''' has to run before DispImage on a page or category change, because DispImage_LoadPicture
-    ''' keeps a box's old picture when that box's file is missing.
+    ''' Disposes and drops the picture of all fifty boxes, which closes their files, and leaves
+    ''' their background color unchanged. It has to run before DispImage on a page or category
+    ''' change, because DispImage_LoadPicture keeps a box's old picture when that box's file is
+    ''' missing.
     ''' </summary>
     Private Sub ClearImage()
         '2018-2-2
 
+        For Each oCtl As Control In Me.Controls
+            If TypeOf oCtl Is PictureBox AndAlso CType(oCtl, PictureBox).Image IsNot Nothing Then
+                CType(oCtl, PictureBox).Image.Dispose()
+            End If
+        Next
         PictureBox1.Image = Nothing
         PictureBox2.Image = Nothing
         PictureBox3.Image = Nothing
@@ -445,7 +451,6 @@ Partial Public Class EzUserLib
         Select Case igEzUserLibTotCatNum
             Case Is <= 10
                 Layout_10()
-                Me.Height = iEzUserLibHeigh_1
             Case Is <= 20
                 Layout_20()
             Case Is <= 30
@@ -574,6 +579,8 @@ Partial Public Class EzUserLib
         ' and 501 in the others).
         Label1.Top = 404
         ComboBox1.Top = 398
+
+        Me.Height = iEzUserLibHeigh_1
 
     End Sub
 

@@ -550,7 +550,7 @@ Partial Class EzUserLib
         Call InsBlcok()
     End Sub
     Private Sub PictureBox38_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox38.DoubleClick
-        igEzUserLibImage_Click_Now = iImage_Top_1Row
+        igEzUserLibImage_Click_Now = 38
         Call InsBlcok()
     End Sub
     Private Sub PictureBox39_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox39.DoubleClick

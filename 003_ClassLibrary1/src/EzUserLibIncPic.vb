@@ -26,4 +26,9 @@ Public Class EzUserLibIncPic
             Me.PictureBox1.Image = System.Drawing.Image.FromFile(sFileName)
         End If
     End Sub
+
+    Private Sub EzUserLibIncPic_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' Disposing the picture closes its file, so that a later export can replace it.
+        If Me.PictureBox1.Image IsNot Nothing Then Me.PictureBox1.Image.Dispose()
+    End Sub
 End Class

@@ -69,6 +69,7 @@ Module EzUserLib_Sub
                         Call EzUserLib_InsBlock()
                 End Select
             End If
+            myform.Dispose()
             myform = Nothing
         Loop
         Thisdrawing = Nothing
@@ -234,6 +235,8 @@ Module EzUserLib_Sub
         For Each ttt In tmpss
             ttt.Move(Tmpx1, Tmpx)
         Next
+        ' The errors passed over above include a failed export or write, which the user is told.
+        If Err.Number <> 0 Then MsgBox(tmpstr & " 路徑無法製作檔案 !!")
 
         tmpss = Nothing
     End Sub
@@ -250,12 +253,12 @@ Module EzUserLib_Sub
         Next
         ii = 0
         For Each Data In Datas
-            If Len(Data) = 0 Or Mid(Data, 1, 1) = "#" Then
+            If Mid(Data, 1, 1) = "#" Then
                 '不寫入
             Else
                 ii = ii + 1
-                ' Only the first 40 name lines are kept. Blank lines and lines starting with # are
-                ' skipped and do not use a slot.
+                ' Only the first 40 name lines are kept. Lines starting with # are skipped and do
+                ' not use a slot; a blank line is an empty name, as EzUserLib_WriteCatName writes it.
                 If ii < 41 Then
                     sgEzUserLibCatName(ii) = Data
                 End If
