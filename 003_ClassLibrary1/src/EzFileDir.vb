@@ -107,9 +107,10 @@ Module EzFileDir
         Dim fInfo As FileInfo
         bgEzFile_DelFile = False
         fInfo = New FileInfo(sFile)
-        ' A missing file is not an error; nothing is deleted.
+        ' A missing file is not an error; nothing is deleted and False is returned.
         If fInfo.Exists Then
             fInfo.Delete()
+            bgEzFile_DelFile = True
         End If
     End Function
 
@@ -149,6 +150,7 @@ Module EzFileDir
                 ' CopyTo throws if the target exists and bOverRide is False.
                 fInfo.CopyTo(sToName, bOverRide)
                 fInfo = Nothing
+                bgEzFile_CopyFile = True
             Else
                 Return False
             End If

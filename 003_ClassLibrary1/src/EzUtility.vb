@@ -95,7 +95,7 @@ Module EzUtility
             If bByCorner Then
                 Pw = Thisdrawing.Utility.TranslateCoordinates(Pt, AcCoordinateSystem.acWorld, AcCoordinateSystem.acUCS, False)
                 On Error Resume Next
-                sGetPt = Thisdrawing.Utility.GetCorner(Pt, sPromp)
+                sGetPt = Thisdrawing.Utility.GetCorner(Pw, sPromp)
             Else
                 ' The base point is translated from world to UCS before it is passed to GetPoint.
                 Pw = Thisdrawing.Utility.TranslateCoordinates(Pt, AcCoordinateSystem.acWorld, AcCoordinateSystem.acUCS, False)
