@@ -955,8 +955,6 @@ CalError:
                     ' because its measurement is read-only.
                     If editEnt.ObjectName = "AcDbText" Or editEnt.ObjectName = "AcDbMText" Then
                         editEnt.TextString = Str1
-                    ElseIf editEnt.TextOverride <> "" Then
-                        editEnt.TextOverride = Str1
                     Else
                         editEnt.TextOverride = Str1
                     End If
