@@ -10,7 +10,7 @@ Module EzDrawObj
     Sub gEz_NewLine(ByVal P1 As Object, ByVal P2 As Object, ByVal iColor As Integer, ByVal sLt As String, ByVal sLa As String)
         Dim aLine As Autodesk.AutoCAD.Interop.Common.AcadLine
         ' Points closer than 1e-10 apart are skipped, so no zero-length line is ever added.
-        If dgEz_2PDis(P1, P2) < 0.0000000001 Then Exit Sub
+        If dgEz_2PDis(P1, P2) < dgEz_Zero Then Exit Sub
         ' Only Double() arrays reach AddLine; any other point type leaves the drawing unchanged.
         If TypeName(P1) = "Double()" And TypeName(P2) = "Double()" Then
             ' TILEMODE 1 means model space is current; otherwise the line goes into paper space.
@@ -40,7 +40,7 @@ Module EzDrawObj
     ''' </summary>
     Sub gEz_NewLine_old(ByVal P1 As Object, ByVal P2 As Object, ByVal iColor As Integer, ByVal sLt As String, ByVal sLa As String)
         Dim aLine As Autodesk.AutoCAD.Interop.Common.AcadLine
-        If dgEz_2PDis(P1, P2) < 0.0000000001 Then Exit Sub
+        If dgEz_2PDis(P1, P2) < dgEz_Zero Then Exit Sub
         If TypeName(P1) = "Double()" And TypeName(P2) = "Double()" Then
             If (Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("tilemode") = 1) Then
                 aLine = ThisDrawing.ModelSpace.AddLine(P1, P2)

@@ -125,8 +125,8 @@ Module EzIni
             Case "userlibtotcatnum"
                 ' Clamped to 0..40: "55" gives 40, "-3" gives 0, and "12.7" rounds to 13.
                 If Val(S2) > 0 Then
-                    If Val(S2) > 40 Then
-                        EzUserLib_Sub.igEzUserLibTotCatNum = 40
+                    If Val(S2) > EzUserLib_Sub.igEzUserLibMaxCatNum Then
+                        EzUserLib_Sub.igEzUserLibTotCatNum = EzUserLib_Sub.igEzUserLibMaxCatNum
                     Else
                         EzUserLib_Sub.igEzUserLibTotCatNum = CInt(Val(S2))
                     End If

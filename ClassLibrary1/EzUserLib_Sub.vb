@@ -259,7 +259,7 @@ Module EzUserLib_Sub
                 ii = ii + 1
                 ' Only the first 40 name lines are kept. Lines starting with # are skipped and do
                 ' not use a slot; a blank line is an empty name, as EzUserLib_WriteCatName writes it.
-                If ii < 41 Then
+                If ii <= igEzUserLibMaxCatNum Then
                     sgEzUserLibCatName(ii) = Data
                 End If
             End If

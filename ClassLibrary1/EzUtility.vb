@@ -36,7 +36,7 @@ Module EzUtility
         ' A2 is never assigned and stays 0, so Z is ignored: (0,0) to (3,4) gives 5.
         dgEz_2PDis = Math.Sqrt(Math.Sqrt(A1 ^ 2 + B1 ^ 2) ^ 2 + A2 ^ 2)
         ' Distances under 1e-10 are returned as exactly 0.
-        If dgEz_2PDis < 0.0000000001 Then dgEz_2PDis = 0
+        If dgEz_2PDis < dgEz_Zero Then dgEz_2PDis = 0
     End Function
     ' 三维长度
     Public Function dgEz_2PDis_3D(ByVal Ps As Object, ByVal Pe As Object) As Double
@@ -46,7 +46,7 @@ Module EzUtility
         A2 = Ps(2) - Pe(2)
         ' Ps and Pe need a Z element. (0,0,0) to (1,2,2) gives 3.
         dgEz_2PDis_3D = Math.Sqrt(Math.Sqrt(A1 ^ 2 + B1 ^ 2) ^ 2 + A2 ^ 2)
-        If dgEz_2PDis_3D < 0.0000000001 Then dgEz_2PDis_3D = 0
+        If dgEz_2PDis_3D < dgEz_Zero Then dgEz_2PDis_3D = 0
     End Function
     Public Function bgEz_LineTypeExit(ByVal LT As String) As Boolean
         Dim lay As Object
