@@ -83,7 +83,7 @@ Module EzCal_Sub
                                 sSLast = Nothing
                                 bEzCal_ReCal = True
                                 Dim s3 As String
-                                s3 = EzCal_SelTrangleDim()
+                                s3 = EzCal_SelTriangleDim()
                                 If s3 = "" Then Exit Select
                                 If sEzCal_TextCont = "" Then
                                     sEzCal_SelectTextCont = s3
@@ -661,7 +661,7 @@ CalError:
         Return StrV1
     End Function
     '=========================================================================================================
-    Private Function EzCal_SelTrangleDim() As String
+    Private Function EzCal_SelTriangleDim() As String
         Dim AcadEd As Autodesk.AutoCAD.EditorInput.Editor
         AcadEd = Autodesk.AutoCAD.ApplicationServices. _
             Application.DocumentManager.MdiActiveDocument.Editor

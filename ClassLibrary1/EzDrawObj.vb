@@ -20,15 +20,15 @@ Module EzDrawObj
                 aLine = ThisDrawing.PaperSpace.AddLine(P1, P2)
             End If
             ' A color that fails the check falls back to 256, which is ByLayer.
-            If bgEz_ColorExit(iColor) = True Then
+            If bgEz_ColorExist(iColor) = True Then
                 aLine.color = iColor
             Else
                 aLine.color = 256
             End If
             ' A layer or linetype that fails its check is not set, so the line keeps the value it
             ' was created with.
-            If bgEz_LayerExit(sLa) = True Then aLine.Layer = sLa
-            If bgEz_LineTypeExit(sLt) = True Then aLine.Linetype = sLt
+            If bgEz_LayerExist(sLa) = True Then aLine.Layer = sLa
+            If bgEz_LineTypeExist(sLt) = True Then aLine.Linetype = sLt
             aLine.Update()
             aLine = Nothing
         End If
@@ -49,7 +49,7 @@ Module EzDrawObj
             End If
 
             If iColor > 0 Then
-                If bgEz_ColorExit(iColor) = True Then
+                If bgEz_ColorExist(iColor) = True Then
                     aLine.color = iColor
                 End If
             Else
@@ -58,13 +58,13 @@ Module EzDrawObj
 
             ' Empty layer and linetype names skip the checks entirely.
             If sLa <> "" Then
-                If bgEz_LayerExit(sLa) = True Then
+                If bgEz_LayerExist(sLa) = True Then
                     aLine.Layer = sLa
                 End If
             End If
 
             If sLt <> "" Then
-                If bgEz_LineTypeExit(sLt) = True Then
+                If bgEz_LineTypeExist(sLt) = True Then
                     aLine.Linetype = sLt
                 End If
             End If

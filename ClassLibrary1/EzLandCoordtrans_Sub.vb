@@ -100,7 +100,7 @@ Module EzLandCoordtrans_Sub
         Dim fN, fE As Double
         Dim fNT, fET As Double
         Dim poPt1(2), poPt2(2) As Double
-        Dim iTextSize As Double
+        Dim dTextSize As Double
         Dim sString As String
         Dim bString As Boolean
         Dim iComma As Integer
@@ -115,21 +115,21 @@ Module EzLandCoordtrans_Sub
         Dim iLTx As Integer
 
         Dim u As Object
-        Dim strZ As Integer
+        Dim iScale As Integer
         ' USERI2 picks the scale: 1 gives 100, 2 gives 1000 and 3 gives 1. Any other value, such
         ' as the default 0, gives 100 as 1 does.
         u = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("useri2")
         If u = 1 Then
-            strZ = 100
+            iScale = 100
         ElseIf u = 2 Then
-            strZ = 1000
+            iScale = 1000
         ElseIf u = 3 Then
-            strZ = 1
+            iScale = 1
         Else
-            strZ = 100
+            iScale = 100
         End If
 
-        iTextSize = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("textsize")
+        dTextSize = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("textsize")
         iLfCdm = Len(sS1)
         bString = False
         iComma = 0
@@ -161,8 +161,8 @@ Module EzLandCoordtrans_Sub
                             sY = sString
                         Case 3
                             ' The third field is used as X and the fourth, read at CR, as Y, both
-                            ' multiplied by strZ.
-                            fN = Val(sString) * strZ
+                            ' multiplied by iScale.
+                            fN = Val(sString) * iScale
                             sN = sString
                             ' Running sums for the parcel centre. When a parcel change is found,
                             ' they already include the next parcel's first point.
@@ -170,7 +170,7 @@ Module EzLandCoordtrans_Sub
                     End Select
                     sString = ""
                 Case 13
-                    fE = Val(sString) * strZ
+                    fE = Val(sString) * iScale
                     sE = sString
                     fET = fET + fE
                     bString = True
@@ -189,7 +189,7 @@ Module EzLandCoordtrans_Sub
                     ' example, (0,0),(10,0),(10,10),(0,10) then (50,50) gives X = (70-50)/4 = 5.
                     poCt(0) = (fNT - fN) / iLSL
                     poCt(1) = (fET - fE) / iLSL
-                    oText = Thisdrawing.ModelSpace.AddText(sGS, poCt, iTextSize)
+                    oText = Thisdrawing.ModelSpace.AddText(sGS, poCt, dTextSize)
                     fNT = fN
                     fET = fE
                     ' Closes the previous parcel from its last point back to its first.
@@ -203,14 +203,14 @@ Module EzLandCoordtrans_Sub
                 poPt1(0) = fN
                 poPt1(1) = fE
                 poPt1(2) = 0
-                oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, iTextSize)
+                oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, dTextSize)
                 ' Point name and coordinates are stacked below the parcel name, 1.5 text heights
                 ' apart.
-                poPt1(1) = poPt1(1) - iTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, iTextSize)
+                poPt1(1) = poPt1(1) - dTextSize * 1.5
+                oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, dTextSize)
                 sXX = "(" & sN & "," & sE & ")"
-                poPt1(1) = poPt1(1) - iTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, iTextSize)
+                poPt1(1) = poPt1(1) - dTextSize * 1.5
+                oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, dTextSize)
                 bString = False
                 If bNewLine = True Then
                     ' The first point of a parcel is kept in poTxt for the closing line.
@@ -248,14 +248,14 @@ Module EzLandCoordtrans_Sub
                 poPt1(0) = fN
                 poPt1(1) = fE
                 poPt1(2) = 0
-                oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, iTextSize)
+                oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, dTextSize)
                 oText.Update()
-                poPt1(1) = poPt1(1) - iTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, iTextSize)
+                poPt1(1) = poPt1(1) - dTextSize * 1.5
+                oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, dTextSize)
                 oText.Update()
                 sXX = "(" & sN & "," & sE & ")"
-                poPt1(1) = poPt1(1) - iTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, iTextSize)
+                poPt1(1) = poPt1(1) - dTextSize * 1.5
+                oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, dTextSize)
                 oText.Update()
                 bString = False
                 poPt2(0) = fN
@@ -269,7 +269,7 @@ Module EzLandCoordtrans_Sub
             ' directly.
             poCt(0) = fNT / iLSL
             poCt(1) = fET / iLSL
-            oText = Thisdrawing.ModelSpace.AddText(sGS, poCt, iTextSize)
+            oText = Thisdrawing.ModelSpace.AddText(sGS, poCt, dTextSize)
         End If
 
     End Sub

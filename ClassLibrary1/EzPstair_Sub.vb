@@ -171,7 +171,7 @@ Module EzPstair_Sub
                             Resp = fEzPstair2_3P_SFT.ShowDialog
                             fEzPstair2_3P_SFT = Nothing
                         Else
-                            Dim fEzPstair2_3P As New EzPstair23P
+                            Dim fEzPstair2_3P As New EzPstair2_3P
                             Resp = fEzPstair2_3P.ShowDialog
                             fEzPstair2_3P = Nothing
                         End If

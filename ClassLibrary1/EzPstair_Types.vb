@@ -34,7 +34,7 @@ Public Class EzPstair2_SFT
     End Sub
 End Class
 
-Public Class EzPstair23P
+Public Class EzPstair2_3P
     Inherits EzPstair
 
     Public Sub New()

@@ -193,332 +193,332 @@ Partial Class EzUserLib
     End Sub
 
     ''' <summary>
-    ''' A click on a preview selects its slot; main_sub repaints the highlight and the title.
+    ''' A click on a preview selects its slot; DispSelection repaints the highlight and the title.
     ''' </summary>
     Private Sub PictureBox1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         igEzUserLibImage_Click_Now = 1
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
         igEzUserLibImage_Click_Now = 2
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.Click
         igEzUserLibImage_Click_Now = 3
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.Click
         igEzUserLibImage_Click_Now = 4
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.Click
         igEzUserLibImage_Click_Now = 5
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.Click
         igEzUserLibImage_Click_Now = 6
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.Click
         igEzUserLibImage_Click_Now = 7
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.Click
         igEzUserLibImage_Click_Now = 8
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.Click
         igEzUserLibImage_Click_Now = 9
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.Click
         igEzUserLibImage_Click_Now = 10
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox11_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.Click
         igEzUserLibImage_Click_Now = 11
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.Click
         igEzUserLibImage_Click_Now = 12
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox13_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox13.Click
         igEzUserLibImage_Click_Now = 13
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox14_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox14.Click
         igEzUserLibImage_Click_Now = 14
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox15.Click
         igEzUserLibImage_Click_Now = 15
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox16_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox16.Click
         igEzUserLibImage_Click_Now = 16
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox17_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox17.Click
         igEzUserLibImage_Click_Now = 17
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox18_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox18.Click
         igEzUserLibImage_Click_Now = 18
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox19_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox19.Click
         igEzUserLibImage_Click_Now = 19
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox20_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox20.Click
         igEzUserLibImage_Click_Now = 20
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox21_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox21.Click
         igEzUserLibImage_Click_Now = 21
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox22_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox22.Click
         igEzUserLibImage_Click_Now = 22
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox23_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox23.Click
         igEzUserLibImage_Click_Now = 23
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox24_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox24.Click
         igEzUserLibImage_Click_Now = 24
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox25.Click
         igEzUserLibImage_Click_Now = 25
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox26_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox26.Click
         igEzUserLibImage_Click_Now = 26
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox27_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox27.Click
         igEzUserLibImage_Click_Now = 27
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox28_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox28.Click
         igEzUserLibImage_Click_Now = 28
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox29_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox29.Click
         igEzUserLibImage_Click_Now = 29
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox30_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox30.Click
         igEzUserLibImage_Click_Now = 30
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox31_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox31.Click
         igEzUserLibImage_Click_Now = 31
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox32_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox32.Click
         igEzUserLibImage_Click_Now = 32
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox33_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox33.Click
         igEzUserLibImage_Click_Now = 33
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox34_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox34.Click
         igEzUserLibImage_Click_Now = 34
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox35_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox35.Click
         igEzUserLibImage_Click_Now = 35
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox36_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox36.Click
         igEzUserLibImage_Click_Now = 36
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox37_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox37.Click
         igEzUserLibImage_Click_Now = 37
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox38_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox38.Click
         igEzUserLibImage_Click_Now = 38
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox39_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox39.Click
         igEzUserLibImage_Click_Now = 39
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox40_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox40.Click
         igEzUserLibImage_Click_Now = 40
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox41_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox41.Click
         igEzUserLibImage_Click_Now = 41
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox42_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox42.Click
         igEzUserLibImage_Click_Now = 42
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox43_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox43.Click
         igEzUserLibImage_Click_Now = 43
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox44_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox44.Click
         igEzUserLibImage_Click_Now = 44
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox45_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox45.Click
         igEzUserLibImage_Click_Now = 45
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox46_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox46.Click
         igEzUserLibImage_Click_Now = 46
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox47_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox47.Click
         igEzUserLibImage_Click_Now = 47
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox48_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox48.Click
         igEzUserLibImage_Click_Now = 48
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox49_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox49.Click
         igEzUserLibImage_Click_Now = 49
-        Call main_sub()
+        Call DispSelection()
     End Sub
     Private Sub PictureBox50_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox50.Click
         igEzUserLibImage_Click_Now = 50
-        Call main_sub()
+        Call DispSelection()
     End Sub
 
     Private Sub PictureBox1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox1.DoubleClick
         igEzUserLibImage_Click_Now = 1
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox2.DoubleClick
         igEzUserLibImage_Click_Now = 2
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox3_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox3.DoubleClick
         igEzUserLibImage_Click_Now = 3
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox4_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox4.DoubleClick
         igEzUserLibImage_Click_Now = 4
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox5_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox5.DoubleClick
         igEzUserLibImage_Click_Now = 5
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox6_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox6.DoubleClick
         igEzUserLibImage_Click_Now = 6
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox7_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox7.DoubleClick
         igEzUserLibImage_Click_Now = 7
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox8_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox8.DoubleClick
         igEzUserLibImage_Click_Now = 8
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox9_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox9.DoubleClick
         igEzUserLibImage_Click_Now = 9
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox10_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox10.DoubleClick
         igEzUserLibImage_Click_Now = 10
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox11_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox11.DoubleClick
         igEzUserLibImage_Click_Now = 11
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox12_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox12.DoubleClick
         igEzUserLibImage_Click_Now = 12
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox13_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox13.DoubleClick
         igEzUserLibImage_Click_Now = 13
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox14_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox14.DoubleClick
         igEzUserLibImage_Click_Now = 14
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox15_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox15.DoubleClick
         igEzUserLibImage_Click_Now = 15
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox16_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox16.DoubleClick
         igEzUserLibImage_Click_Now = 16
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox17_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox17.DoubleClick
         igEzUserLibImage_Click_Now = 17
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox18_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox18.DoubleClick
         igEzUserLibImage_Click_Now = 18
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox19_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox19.DoubleClick
         igEzUserLibImage_Click_Now = 19
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox20_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox20.DoubleClick
         igEzUserLibImage_Click_Now = 20
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox21_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox21.DoubleClick
         igEzUserLibImage_Click_Now = 21
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox22_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox22.DoubleClick
         igEzUserLibImage_Click_Now = 22
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox23_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox23.DoubleClick
         igEzUserLibImage_Click_Now = 23
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox24_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox24.DoubleClick
         igEzUserLibImage_Click_Now = 24
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox25_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox25.DoubleClick
         igEzUserLibImage_Click_Now = 25
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox26_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox26.DoubleClick
         igEzUserLibImage_Click_Now = 26
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox27_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox27.DoubleClick
         igEzUserLibImage_Click_Now = 27
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox28_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox28.DoubleClick
         igEzUserLibImage_Click_Now = 28
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox29_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox29.DoubleClick
         igEzUserLibImage_Click_Now = 29
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox30_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox30.DoubleClick
         igEzUserLibImage_Click_Now = 30
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox31_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox31.DoubleClick
         igEzUserLibImage_Click_Now = 31
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
 
     ''' <summary>
@@ -527,79 +527,79 @@ Partial Class EzUserLib
     ''' </summary>
     Private Sub PictureBox32_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox32.DoubleClick
         igEzUserLibImage_Click_Now = 32
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox33_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox33.DoubleClick
         igEzUserLibImage_Click_Now = 33
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox34_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox34.DoubleClick
         igEzUserLibImage_Click_Now = 34
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox35_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox35.DoubleClick
         igEzUserLibImage_Click_Now = 35
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox36_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox36.DoubleClick
         igEzUserLibImage_Click_Now = 36
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox37_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox37.DoubleClick
         igEzUserLibImage_Click_Now = 37
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox38_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox38.DoubleClick
         igEzUserLibImage_Click_Now = 38
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox39_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox39.DoubleClick
         igEzUserLibImage_Click_Now = 39
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox40_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox40.DoubleClick
         igEzUserLibImage_Click_Now = 40
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox41_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox41.DoubleClick
         igEzUserLibImage_Click_Now = 41
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox42_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox42.DoubleClick
         igEzUserLibImage_Click_Now = 42
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox43_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox43.DoubleClick
         igEzUserLibImage_Click_Now = 43
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox44_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox44.DoubleClick
         igEzUserLibImage_Click_Now = 44
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox45_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox45.DoubleClick
         igEzUserLibImage_Click_Now = 45
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox46_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox46.DoubleClick
         igEzUserLibImage_Click_Now = 46
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox47_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox47.DoubleClick
         igEzUserLibImage_Click_Now = 47
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox48_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox48.DoubleClick
         igEzUserLibImage_Click_Now = 48
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox49_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox49.DoubleClick
         igEzUserLibImage_Click_Now = 49
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
     Private Sub PictureBox50_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBox50.DoubleClick
         igEzUserLibImage_Click_Now = 50
-        Call InsBlcok()
+        Call InsBlock()
     End Sub
 
     ''' <summary>
@@ -639,7 +639,7 @@ Partial Class EzUserLib
     ''' Does the same as Button45. The preview double-clicks use it to insert with the layer and
     ''' scale currently shown on the form.
     ''' </summary>
-    Private Sub InsBlcok()
+    Private Sub InsBlock()
         sgEzUserLibInsLayer = ComboBox1.Text
         If Val(TextBox2.Text) > 0 Then igEzUserLibInsSca = Val(TextBox2.Text)
         igFormSelNum = 4

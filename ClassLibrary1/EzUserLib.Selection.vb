@@ -57,7 +57,7 @@ Partial Public Class EzUserLib
 
     '**********************************************************
 
-    Private Sub main_sub()
+    Private Sub DispSelection()
         ' This refreshes the highlight, button colours, layer and scale after a selection change.
         ' Names and thumbnails are not reloaded here.
         Image_ClickChange()
@@ -102,8 +102,8 @@ Partial Public Class EzUserLib
         ' Fill the layer list before InsLayerSetting puts the chosen layer into the combo text.
         LayerComboSetting()
         InsLayerSetting()
-        ' This shows the insertion scale. main_sub assigns the same value without ToString and
-        ' relies on implicit conversion.
+        ' This shows the insertion scale. DispSelection assigns the same value without ToString
+        ' and relies on implicit conversion.
         TextBox2.Text = igEzUserLibInsSca.ToString
     End Sub
 

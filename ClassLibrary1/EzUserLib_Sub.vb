@@ -111,7 +111,7 @@ Module EzUserLib_Sub
         Dim bSignal As Boolean
         Dim Tmpx(2) As Double
         Dim vProp As Object
-        Dim sfile1, sfile2, sfile3, ttt4 As String
+        Dim sfile1, sfile2, sfile3, sPrefix As String
         Dim sspath As String
         Dim tmpss As AcadSelectionSet
 
@@ -138,18 +138,18 @@ Module EzUserLib_Sub
         vProp = Tmpx
         If idx < 10 Then
             sspath = sgEzUserLibPath & "\usrlib0" & idx
-            ttt4 = "\ezu0" & idx & "-"
+            sPrefix = "\ezu0" & idx & "-"
         Else
             sspath = sgEzUserLibPath & "\usrlib" & idx
-            ttt4 = "\ezu" & idx & "-"
+            sPrefix = "\ezu" & idx & "-"
         End If
         ' Looks for plain files named 1.dwg to 1000.dwg in the category folder. Each one found
         ' gets a preview and a copy under its ezuNN-n name.
         For ii = 1 To 1000
             sfile1 = sspath & "\" & ii & ".dwg"
 
-            sfile3 = sspath & ttt4 & ii
-            sfile2 = sspath & ttt4 & ii & ".dwg"
+            sfile3 = sspath & sPrefix & ii
+            sfile2 = sspath & sPrefix & ii & ".dwg"
             If EzFileDir.bgEzFile_FileExist(sfile1) = True Then
                 newBlkRef = Thisdrawing.ModelSpace.InsertBlock(vProp, sfile1, 1, 1, 1, 0)
                 Thisdrawing.Application.ZoomExtents()
@@ -175,7 +175,7 @@ Module EzUserLib_Sub
         Dim Tmpx1(2) As Double
         Dim oInsertionPoint As Object
         Dim tmpss As AcadSelectionSet
-        Dim ttt As Autodesk.AutoCAD.Interop.Common.AcadEntity
+        Dim oEntity As Autodesk.AutoCAD.Interop.Common.AcadEntity
         Dim ii As Integer
         Dim bSignal As Boolean
         Dim tmpstr As String
@@ -228,12 +228,12 @@ Module EzUserLib_Sub
         ' Moves the selection so the picked base point lands on the origin, writes it out, then
         ' moves it back. The saved block then inserts relative to that point, and the drawing is
         ' left as it was.
-        For Each ttt In tmpss
-            ttt.Move(Tmpx, Tmpx1)
+        For Each oEntity In tmpss
+            oEntity.Move(Tmpx, Tmpx1)
         Next
         Thisdrawing.Wblock(tmpstr & ".dwg", tmpss)
-        For Each ttt In tmpss
-            ttt.Move(Tmpx1, Tmpx)
+        For Each oEntity In tmpss
+            oEntity.Move(Tmpx1, Tmpx)
         Next
         ' The errors passed over above include a failed export or write, which the user is told.
         If Err.Number <> 0 Then MsgBox(tmpstr & " 路徑無法製作檔案 !!")

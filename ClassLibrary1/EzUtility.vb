@@ -8,24 +8,24 @@ Imports Autodesk.AutoCAD.Interop.Common
 Module EzUtility
 #Region "选择"
     'DG选择图层是否存在
-    Public Function bgEz_LayerExit(ByVal La As String) As Boolean
+    Public Function bgEz_LayerExist(ByVal La As String) As Boolean
         Dim lay As Object
-        bgEz_LayerExit = False
+        bgEz_LayerExist = False
         For Each lay In Thisdrawing.Layers
             If UCase(lay.Name) = UCase(La) Then
-                bgEz_LayerExit = True
+                bgEz_LayerExist = True
                 Exit For
             End If
         Next
         lay = Nothing
     End Function
     ' DG选择颜色号
-    Public Function bgEz_ColorExit(ByVal iCol As Integer) As Boolean
+    Public Function bgEz_ColorExist(ByVal iCol As Integer) As Boolean
         ' Only 1 to 256 pass, so 0 and 257 both return False.
         If iCol > 0 And iCol < 257 Then
-            bgEz_ColorExit = True
+            bgEz_ColorExist = True
         Else
-            bgEz_ColorExit = False
+            bgEz_ColorExist = False
         End If
     End Function
     ' DG两点平面长度
@@ -48,12 +48,12 @@ Module EzUtility
         dgEz_2PDis_3D = Math.Sqrt(Math.Sqrt(A1 ^ 2 + B1 ^ 2) ^ 2 + A2 ^ 2)
         If dgEz_2PDis_3D < dgEz_Zero Then dgEz_2PDis_3D = 0
     End Function
-    Public Function bgEz_LineTypeExit(ByVal LT As String) As Boolean
+    Public Function bgEz_LineTypeExist(ByVal LT As String) As Boolean
         Dim lay As Object
-        bgEz_LineTypeExit = False
+        bgEz_LineTypeExist = False
         For Each lay In Thisdrawing.Linetypes
             If UCase(lay.Name) = UCase(LT) Then
-                bgEz_LineTypeExit = True
+                bgEz_LineTypeExist = True
                 Exit For
             End If
         Next
