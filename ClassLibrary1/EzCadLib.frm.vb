@@ -14,7 +14,7 @@ Partial Public Class EzUserLib
         ' to 50 and page 2 covers 51 to 100. Example: page 2, slot 3 gives sS1 & "53.wmf". The
         ' number is not zero-padded, and the page is taken as 1-based, so page 0 would give
         ' numbers from -49 to 0.
-        sS2$ = EzUtl_ChkFileBackSlash(sS1$ & CStr((EzUserLib_Sub.igEzUserLibCurPage - 1) * 50 + iSeq) & ".wmf")
+        sS2$ = EzUtl_ChkFileBackSlash(sS1$ & (EzUserLib_Sub.igEzUserLibCurPage - 1) * 50 + iSeq & ".wmf")
 
         ' Image.FromFile keeps the .wmf file open while the loaded Image is in use, so a shown
         ' file cannot be replaced or deleted meanwhile. A file that exists but cannot be
@@ -311,9 +311,9 @@ Partial Public Class EzUserLib
         Dim sS1$
 
         If EzUserLib_Sub.igEzUserLibCurCatNum < 10 Then
-            sS1$ = EzUserLib_Sub.sgEzUserLibPath & "\usrlib0" & CStr(EzUserLib_Sub.igEzUserLibCurCatNum) & "\ezu0" & CStr(EzUserLib_Sub.igEzUserLibCurCatNum) & "-"
+            sS1$ = EzUserLib_Sub.sgEzUserLibPath & "\usrlib0" & EzUserLib_Sub.igEzUserLibCurCatNum & "\ezu0" & EzUserLib_Sub.igEzUserLibCurCatNum & "-"
         Else
-            sS1$ = EzUserLib_Sub.sgEzUserLibPath & "\usrlib" & CStr(EzUserLib_Sub.igEzUserLibCurCatNum) & "\ezu" & CStr(EzUserLib_Sub.igEzUserLibCurCatNum) & "-"
+            sS1$ = EzUserLib_Sub.sgEzUserLibPath & "\usrlib" & EzUserLib_Sub.igEzUserLibCurCatNum & "\ezu" & EzUserLib_Sub.igEzUserLibCurCatNum & "-"
         End If
 
         ' Slot n always goes to PictureBoxn, so the grid order on screen follows the

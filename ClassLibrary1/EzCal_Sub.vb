@@ -336,7 +336,6 @@ CalError:
         ' before "(" as in "2(3)", "(" followed by "*", "/" or ")", an operator right before ")",
         ' and a digit right after ")".
         Dim Flag1 As Boolean = False
-        Dim zP As Integer = 0
         Dim Len1 As Integer
         Len1 = Len(S1)
         ' Starting with "+" gives the first character a neutral predecessor. CharV3 becomes a
@@ -503,7 +502,6 @@ CalError:
         On Error Resume Next
         ' Create a new selection set, cleaning up any
         ' which may currently exist with the same name.
-        Dim bssExist As Boolean = True
         ' SelectionSets.Add fails for a name already in use, so any earlier "ss1" is deleted first
         ' and the loop stops at the match.
         For I As Integer = 0 To ThisDrawing.SelectionSets.Count - 1
@@ -513,14 +511,10 @@ CalError:
                 I = ThisDrawing.SelectionSets.Count
             End If
         Next
-        If bssExist Then
-            sSLast = ThisDrawing.SelectionSets.Add("ss1")
-        End If
+        sSLast = ThisDrawing.SelectionSets.Add("ss1")
         sSLast.Clear()
         Dim TotalMeas1, TotalMeas2, TotalMeas3 As String
         Dim editEnt As AcadEntity
-        Dim TextStr1 As String = ""
-        Dim TextStr2 As String = ""
         Dim TextStr3 As String = ""
         Dim StrV1 As String = ""
         '===========================================================================================================
@@ -680,7 +674,6 @@ CalError:
         On Error Resume Next
         ' Create a new selection set, cleaning up any
         ' which may currently exist with the same name.
-        Dim bssExist As Boolean = True
         For I As Integer = 0 To ThisDrawing.SelectionSets.Count - 1
             If ThisDrawing.SelectionSets.Item(I).Name = "ss1" Then
                 sSLast = ThisDrawing.SelectionSets.Item(I)
@@ -688,15 +681,11 @@ CalError:
                 I = ThisDrawing.SelectionSets.Count
             End If
         Next
-        If bssExist Then
-            sSLast = ThisDrawing.SelectionSets.Add("ss1")
-        End If
+        sSLast = ThisDrawing.SelectionSets.Add("ss1")
         sSLast.Clear()
-        Dim TotalMeas1, TotalMeas2, TotalMeas3 As String
+        Dim TotalMeas1, TotalMeas2 As String
         Dim editEnt As AcadEntity
-        Dim TextStr1 As String = ""
         Dim TextStr2 As String = ""
-        Dim TextStr3 As String = ""
         Dim StrV1 As String = ""
         Dim DimPtr1, DimPtr2, DimPtr3 As Integer
         DimPtr1 = 0
@@ -706,7 +695,6 @@ CalError:
         sSLast.SelectOnScreen()
         TotalMeas1 = ""
         TotalMeas2 = ""
-        TotalMeas3 = ""
         For Each editEnt In sSLast
             If editEnt.ObjectName = "AcDbRotatedDimension" Or editEnt.ObjectName = "AcDbAlignedDimension" Then
                 DimPtr3 = DimPtr3 + 1
@@ -806,7 +794,6 @@ CalError:
         On Error Resume Next
         ' Create a new selection set, cleaning up any
         ' which may currently exist with the same name.
-        Dim bssExist As Boolean = True
         For I As Integer = 0 To ThisDrawing.SelectionSets.Count - 1
             If ThisDrawing.SelectionSets.Item(I).Name = "ss1" Then
                 sSLast = ThisDrawing.SelectionSets.Item(I)
@@ -814,15 +801,11 @@ CalError:
                 I = ThisDrawing.SelectionSets.Count
             End If
         Next
-        If bssExist Then
-            sSLast = ThisDrawing.SelectionSets.Add("ss1")
-        End If
+        sSLast = ThisDrawing.SelectionSets.Add("ss1")
         sSLast.Clear()
-        Dim TotalMeas1, TotalMeas2, TotalMeas3 As String
+        Dim TotalMeas1, TotalMeas2 As String
         Dim editEnt As AcadEntity
-        Dim TextStr1 As String = ""
         Dim TextStr2 As String = ""
-        Dim TextStr3 As String = ""
         Dim StrV1 As String = ""
         Dim DimPtr1, DimPtr2, DimPtr3 As Integer
         DimPtr1 = 0
@@ -832,7 +815,6 @@ CalError:
         sSLast.SelectOnScreen()
         TotalMeas1 = ""
         TotalMeas2 = ""
-        TotalMeas3 = ""
         For Each editEnt In sSLast
             If editEnt.ObjectName = "AcDbRotatedDimension" Or editEnt.ObjectName = "AcDbAlignedDimension" Then
                 DimPtr3 = DimPtr3 + 1
@@ -917,10 +899,8 @@ CalError:
     Private Sub EzCal_UpDateText()
         Dim editEnt As AcadEntity
         Dim I As Integer
-        Dim TextV(2) As Double
         ' Runs only when a selection is held and the text is non-empty.
         If Not TypeName(sSLast) = "Nothing" And sEzCal_TextCont <> "" Then
-            Dim Len1 As Integer = Len(sEzCal_TextCont)
             Dim TextP As Integer = 0
             For Each editEnt In sSLast
                 TextP = TextP + 1
@@ -965,7 +945,6 @@ CalError:
     'EzCal_WriteText============================================================
     Private Sub EzCal_WriteText()
         Dim Flag1 As Boolean
-        Dim TextSiz As Double
         Dim I As Integer
         Dim Len1 As Integer
         Dim Point2(2) As Double
@@ -981,7 +960,6 @@ CalError:
             Flag1 = False
         End If
         If Flag1 Then
-            TextSiz = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("textsize")
             Dim TextV1 As String
             Dim TextV2 As String = ""
             If sEzCal_CalText <> "" Then
@@ -1026,10 +1004,8 @@ CalError:
     'EzCal_SelText==============================================================
     Private Sub EzCal_SelText()
         Dim editEnt As AcadEntity
-        Dim IsDimension As Boolean
         Dim I As Integer
         Dim entP As Integer
-        Dim flag1 As Boolean = True
         Dim tmpStr, tmpStr2 As String
         ' Same "ss1" reset as in the shape pickers, because Add fails for a name in use.
         For I = 0 To ThisDrawing.SelectionSets.Count - 1
@@ -1040,14 +1016,11 @@ CalError:
             End If
         Next
 
-        If flag1 Then
-            sSLast = ThisDrawing.SelectionSets.Add("ss1")
-        End If
+        sSLast = ThisDrawing.SelectionSets.Add("ss1")
 
         sSLast.Clear()
         sSLast.SelectOnScreen()
         sEzCal_SelectTextCont = ""
-        IsDimension = True
         For Each editEnt In sSLast
             ' Only Text, MText and rotated dimensions contribute, and other picks are skipped.
             ' Dimension values here are not scaled by USERI2.
@@ -1055,7 +1028,6 @@ CalError:
                 If editEnt.ObjectName = "AcDbText" Or editEnt.ObjectName = "AcDbMText" Then
                     tmpStr = editEnt.TextString
                 Else
-                    IsDimension = False
                     If editEnt.TextOverride <> "" Then
                         tmpStr = ThisDrawing.Utility.RealToString(Val(editEnt.TextOverride), AcUnits.acDecimal, iGDimDec)
                     Else
@@ -1158,8 +1130,6 @@ CalError:
                     ' With FoLWithLF set, each term goes on its own line.
                     If bEzCal_FoLWithLF Then
                         sEzCal_SelectTextCont = sEzCal_SelectTextCont & vbCrLf
-                    Else
-                        sEzCal_SelectTextCont = sEzCal_SelectTextCont
                     End If
                 End If
 

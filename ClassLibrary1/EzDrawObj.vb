@@ -77,7 +77,6 @@ Module EzDrawObj
     Sub gEz_NewBlockFromFile(ByVal sFname As String, ByVal insertPt As Autodesk.AutoCAD.Geometry.Point3d, ByVal dSca As Double, ByVal dRot As Double, ByVal sLay As String)
         Dim doc As Autodesk.AutoCAD.ApplicationServices.Document = Autodesk.AutoCAD.ApplicationServices.Application.DocumentManager.MdiActiveDocument
         Dim db As Autodesk.AutoCAD.DatabaseServices.Database = doc.Database
-        Dim ed As Autodesk.AutoCAD.EditorInput.Editor = doc.Editor
         Dim blkId As Autodesk.AutoCAD.DatabaseServices.ObjectId
         Using Transaction As Autodesk.AutoCAD.DatabaseServices.Transaction = db.TransactionManager.StartTransaction
 

@@ -31,11 +31,9 @@ Module EzFileDir
     '============== 切除檔案的副檔名  2014.01.29
     Function sgEzFile_CutFileExtName(sFname As String) As String
         Dim i As Integer = 1
-        Dim j As Integer
         Dim Lens As Integer = Len(sFname)
         Dim sName As String = ""
         For i = Lens To 1 Step -1
-            j = Asc(Mid(sFname, i, 1))
             ' 92 and 47 are the codes for '\' and '/'. If a separator is met before any '.', there
             ' is no extension and the whole string is returned, so "C:\a.b\c" stays as it is.
             If Asc(Mid(sFname, i, 1)) = 92 Or Asc(Mid(sFname, i, 1)) = 47 Then
@@ -177,10 +175,7 @@ Module EzFileDir
     End Function
 
     Sub bgEzFile_WriteTxtFile(ByVal sFname As String, ByVal Lst As List(Of String))
-        Dim fileExist As Boolean = True
-        Dim llTxt As FileInfo
         Try
-            llTxt = New FileInfo(sFname)
             ' False overwrites any existing file.
             Dim mWriter2 As New StreamWriter(sFname, False, System.Text.Encoding.GetEncoding("Big5"))
             For Each str As String In Lst
@@ -191,13 +186,9 @@ Module EzFileDir
         Catch ex As Exception
             MsgBox(sFname & " 路徑無法製作檔案 !!")
         End Try
-        llTxt = Nothing
     End Sub
     Sub bgEzFile_AppendTxtFile(ByVal sFname As String, ByVal Lst As List(Of String))
-        Dim fileExist As Boolean = True
-        Dim llTxt As FileInfo
         Try
-            llTxt = New FileInfo(sFname)
             ' True appends to the file and creates it if it is missing.
             Dim myWriter As New StreamWriter(sFname, True, System.Text.Encoding.GetEncoding("Big5"))
             For Each str As String In Lst
@@ -208,6 +199,5 @@ Module EzFileDir
         Catch ex As Exception
             MsgBox(sFname & " 路徑無法製作檔案 !!")
         End Try
-        llTxt = Nothing
     End Sub
 End Module

@@ -42,7 +42,7 @@ Module EzPstair_Sub
         iEzPstair_Ptype = 1
 
         Dim sPars As String
-        Dim i, j, k, l As Integer
+        Dim i, j, l As Integer
         Dim sTmp As String
         ' USERS5 holds up to 16 comma-separated fields in the fixed order of the Select Case
         ' below, e.g. " 210, 210, 60, 60, 30, 5, 5, 8, 10, 8, 8, 1, 0,1,0,0". The writer at the

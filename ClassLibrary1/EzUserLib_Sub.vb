@@ -108,7 +108,6 @@ Module EzUserLib_Sub
     Private Sub EzUserLib_Batch()
         Dim newBlkRef As Autodesk.AutoCAD.Interop.Common.AcadBlockReference
         Dim ii, idx As Integer
-        Dim bSignal As Boolean
         Dim Tmpx(2) As Double
         Dim vProp As Object
         Dim sfile1, sfile2, sfile3, sPrefix As String
@@ -117,7 +116,6 @@ Module EzUserLib_Sub
 
         idx = igEzUserLibCurCatNum
 
-        bSignal = True
         ' Adding a set whose name already exists fails, so any old "ssuserlib" is deleted first.
         ' Setting ii to Count stops the scan after the first match.
         For ii = 0 To Thisdrawing.SelectionSets.Count - 1
@@ -127,9 +125,7 @@ Module EzUserLib_Sub
                 ii = Thisdrawing.SelectionSets.Count
             End If
         Next
-        If bSignal = True Then
-            tmpss = Thisdrawing.SelectionSets.Add("ssuserlib")
-        End If
+        tmpss = Thisdrawing.SelectionSets.Add("ssuserlib")
         tmpss.Clear()
 
         Tmpx(0) = 0
@@ -177,14 +173,12 @@ Module EzUserLib_Sub
         Dim tmpss As AcadSelectionSet
         Dim oEntity As Autodesk.AutoCAD.Interop.Common.AcadEntity
         Dim ii As Integer
-        Dim bSignal As Boolean
         Dim tmpstr As String
 
         Tmpx1(0) = 0
         Tmpx1(1) = 0
         Tmpx1(2) = 0
 
-        bSignal = True
         For ii = 0 To Thisdrawing.SelectionSets.Count - 1
             If Thisdrawing.SelectionSets.Item(ii).Name = "ssuserlib" Then
                 tmpss = Thisdrawing.SelectionSets.Item(ii)
@@ -192,9 +186,7 @@ Module EzUserLib_Sub
                 ii = Thisdrawing.SelectionSets.Count
             End If
         Next
-        If bSignal = True Then
-            tmpss = Thisdrawing.SelectionSets.Add("ssuserlib")
-        End If
+        tmpss = Thisdrawing.SelectionSets.Add("ssuserlib")
         tmpss.Clear()
 
         ' From here on, errors do not stop the method. An empty selection or a cancelled pick just

@@ -82,7 +82,6 @@ Module EzUtility
 
         ' Initialize keywords
         If bKList Then
-            sKList = sKList
             ' Flag 128 lets typed text that is not a point come back through GetInput.
             Thisdrawing.Utility.InitializeUserInput(128, sKList)
         End If
