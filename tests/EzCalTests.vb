@@ -1,7 +1,7 @@
 Imports Autodesk.AutoCAD.Interop.Common
 Imports AcadApplication = Autodesk.AutoCAD.ApplicationServices.Application
 
-''' <summary>J8 to J12: the calculator, and the expression rules it rests on.</summary>
+''' <summary>The calculator, and the expression rules it rests on.</summary>
 Public Class EzCalTests
     Public Sub New()
         LoadWithIni()

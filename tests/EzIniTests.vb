@@ -1,4 +1,4 @@
-''' <summary>J1: loading the plug-in reads ez.ini from the first support folder that has one.</summary>
+''' <summary>Loading the plug-in reads ez.ini from the first support folder that has one.</summary>
 Public Class EzIniTests
     Private Shared Function Folder(ParamArray sLines() As String) As String
         Dim sDir = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())

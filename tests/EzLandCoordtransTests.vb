@@ -1,7 +1,7 @@
 Imports Autodesk.AutoCAD.Interop.Common
 Imports AcadApplication = Autodesk.AutoCAD.ApplicationServices.Application
 
-''' <summary>J13: pasted "parcel point x y" lines become labelled, closed parcels.</summary>
+''' <summary>Pasted "parcel point x y" lines become labelled, closed parcels.</summary>
 Public Class EzLandCoordtransTests
     <Fact>
     Public Sub TwoParcelsGetLabelsClosedBoundariesAndNamesScaledByUserI2()

@@ -2,7 +2,7 @@ Imports System.Drawing
 Imports Autodesk.AutoCAD.Interop.Common
 Imports AcadApplication = Autodesk.AutoCAD.ApplicationServices.Application
 
-''' <summary>J2 to J7: the block library dialog and its actions, on a library of 12 categories.</summary>
+''' <summary>The block library dialog and its actions, on a library of 12 categories.</summary>
 Public Class EzUserLibTests
     Private ReadOnly sLib As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
     Private ReadOnly sCat As String = Path.Combine(sLib, "usrlib01")
