@@ -93,10 +93,10 @@ Module EzLandCoordtrans_Sub
     End Function
 
     Private Sub sEzLand_DrawSite(ByVal sS1 As String)
-        Dim sGS As String
-        Dim sX, sY As String
+        Dim sCurParcel As String
+        Dim sParcel, sPoint As String
         Dim sN, sE As String
-        Dim sXX As String
+        Dim sCoords As String
         Dim fN, fE As Double
         Dim fNT, fET As Double
         Dim poPt1(2), poPt2(2) As Double
@@ -107,58 +107,58 @@ Module EzLandCoordtrans_Sub
         Dim iAscVal As Integer
         Dim oText As Autodesk.AutoCAD.Interop.Common.AcadText
         Dim bNewLine As Boolean
-        Dim iLfCdm As Integer
-        Dim poTx(2) As Double
+        Dim iLen As Integer
+        Dim poLast(2) As Double
         Dim poCt(2) As Double
-        Dim iLSL As Integer
-        Dim poTxt(2) As Double
-        Dim iLTx As Integer
+        Dim iPtNum As Integer
+        Dim poFirst(2) As Double
+        Dim iL As Integer
 
-        Dim u As Object
+        Dim oUserI2 As Object
         Dim iScale As Integer
         ' USERI2 picks the scale: 1 gives 100, 2 gives 1000 and 3 gives 1. Any other value, such
         ' as the default 0, gives 100 as 1 does.
-        u = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("useri2")
-        If u = 1 Then
+        oUserI2 = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("useri2")
+        If oUserI2 = 1 Then
             iScale = 100
-        ElseIf u = 2 Then
+        ElseIf oUserI2 = 2 Then
             iScale = 1000
-        ElseIf u = 3 Then
+        ElseIf oUserI2 = 3 Then
             iScale = 1
         Else
             iScale = 100
         End If
 
         dTextSize = Autodesk.AutoCAD.ApplicationServices.Application.GetSystemVariable("textsize")
-        iLfCdm = Len(sS1)
+        iLen = Len(sS1)
         bString = False
         iComma = 0
         sString = ""
         bNewLine = True
-        sGS = ""
+        sCurParcel = ""
         fN = 0
         fE = 0
-        iLSL = 0
+        iPtNum = 0
         sN = ""
         sE = ""
-        sX = ""
-        sY = ""
-        For iLTx = 1 To iLfCdm
-            If Asc(Mid$(sS1, iLTx, 1)) = 13 Then
+        sParcel = ""
+        sPoint = ""
+        For iL = 1 To iLen
+            If Asc(Mid$(sS1, iL, 1)) = 13 Then
                 bString = True
             End If
-            iAscVal = Asc(Mid$(sS1, iLTx, 1))
+            iAscVal = Asc(Mid$(sS1, iL, 1))
             Select Case iAscVal
                 Case 44
                     iComma = iComma + 1
                     Select Case iComma
                         Case 1
-                            sX = sString
-                            If sGS = "" Then
-                                sGS = sString
+                            sParcel = sString
+                            If sCurParcel = "" Then
+                                sCurParcel = sString
                             End If
                         Case 2
-                            sY = sString
+                            sPoint = sString
                         Case 3
                             ' The third field is used as X and the fourth, read at CR, as Y, both
                             ' multiplied by iScale.
@@ -178,48 +178,48 @@ Module EzLandCoordtrans_Sub
                     iComma = 0
                 Case 10
                 Case Else
-                    sString = sString & Mid$(sS1, iLTx, 1)
+                    sString = sString & Mid$(sS1, iL, 1)
             End Select
 
-            If bString = True And Len(sX) > 0 And Len(sY) > 0 And Len(sN) > 0 And Len(sE) > 0 Then
+            If bString = True And Len(sParcel) > 0 And Len(sPoint) > 0 And Len(sN) > 0 And Len(sE) > 0 Then
                 ' Records must be grouped by parcel. A parcel name that appears again later starts
                 ' a new boundary and gets a second name label.
-                If sGS <> sX Then
+                If sCurParcel <> sParcel Then
                     ' This is the mean of the previous parcel's points without the new one. For
                     ' example, (0,0),(10,0),(10,10),(0,10) then (50,50) gives X = (70-50)/4 = 5.
-                    poCt(0) = (fNT - fN) / iLSL
-                    poCt(1) = (fET - fE) / iLSL
-                    oText = Thisdrawing.ModelSpace.AddText(sGS, poCt, dTextSize)
+                    poCt(0) = (fNT - fN) / iPtNum
+                    poCt(1) = (fET - fE) / iPtNum
+                    oText = Thisdrawing.ModelSpace.AddText(sCurParcel, poCt, dTextSize)
                     fNT = fN
                     fET = fE
                     ' Closes the previous parcel from its last point back to its first.
-                    EzDrawObj.gEz_NewLine(poTx, poTxt, 0, "", "")
+                    EzDrawObj.gEz_NewLine(poLast, poFirst, 0, "", "")
                     bNewLine = True
-                    sGS = sX
+                    sCurParcel = sParcel
                     ' Becomes 1 below for the new parcel's first point.
-                    iLSL = 0
+                    iPtNum = 0
                 End If
-                iLSL = iLSL + 1
+                iPtNum = iPtNum + 1
                 poPt1(0) = fN
                 poPt1(1) = fE
                 poPt1(2) = 0
-                oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, dTextSize)
+                oText = Thisdrawing.ModelSpace.AddText(sParcel, poPt1, dTextSize)
                 ' Point name and coordinates are stacked below the parcel name, 1.5 text heights
                 ' apart.
                 poPt1(1) = poPt1(1) - dTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, dTextSize)
-                sXX = "(" & sN & "," & sE & ")"
+                oText = Thisdrawing.ModelSpace.AddText(sPoint, poPt1, dTextSize)
+                sCoords = "(" & sN & "," & sE & ")"
                 poPt1(1) = poPt1(1) - dTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, dTextSize)
+                oText = Thisdrawing.ModelSpace.AddText(sCoords, poPt1, dTextSize)
                 bString = False
                 If bNewLine = True Then
-                    ' The first point of a parcel is kept in poTxt for the closing line.
-                    poTx(0) = fN
-                    poTx(1) = fE
-                    poTx(2) = 0
-                    poTxt(0) = fN
-                    poTxt(1) = fE
-                    poTxt(2) = 0
+                    ' The first point of a parcel is kept in poFirst for the closing line.
+                    poLast(0) = fN
+                    poLast(1) = fE
+                    poLast(2) = 0
+                    poFirst(0) = fN
+                    poFirst(1) = fE
+                    poFirst(2) = 0
 
                     poCt(0) = fN
                     poCt(1) = fE
@@ -229,10 +229,10 @@ Module EzLandCoordtrans_Sub
                     poPt2(0) = fN
                     poPt2(1) = fE
                     poPt2(2) = 0
-                    EzDrawObj.gEz_NewLine(poTx, poPt2, 0, "", "")
-                    poTx(0) = fN
-                    poTx(1) = fE
-                    poTx(2) = 0
+                    EzDrawObj.gEz_NewLine(poLast, poPt2, 0, "", "")
+                    poLast(0) = fN
+                    poLast(1) = fE
+                    poLast(2) = 0
                     poCt(0) = (poCt(0) + fN) / 2
                     poCt(1) = (poCt(1) + fE) / 2
                 End If
@@ -241,35 +241,35 @@ Module EzLandCoordtrans_Sub
 
         Next
 
-        If Len(sX) > 0 And Len(sY) > 0 And Len(sN) > 0 And Len(sE) > 0 Then
+        If Len(sParcel) > 0 And Len(sPoint) > 0 And Len(sN) > 0 And Len(sE) > 0 Then
             ' Each record ends in CR, and its point was drawn in the loop, which then cleared
             ' bString. The last point is drawn here only if that did not happen.
             If bString = True Then
                 poPt1(0) = fN
                 poPt1(1) = fE
                 poPt1(2) = 0
-                oText = Thisdrawing.ModelSpace.AddText(sX, poPt1, dTextSize)
+                oText = Thisdrawing.ModelSpace.AddText(sParcel, poPt1, dTextSize)
                 oText.Update()
                 poPt1(1) = poPt1(1) - dTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sY, poPt1, dTextSize)
+                oText = Thisdrawing.ModelSpace.AddText(sPoint, poPt1, dTextSize)
                 oText.Update()
-                sXX = "(" & sN & "," & sE & ")"
+                sCoords = "(" & sN & "," & sE & ")"
                 poPt1(1) = poPt1(1) - dTextSize * 1.5
-                oText = Thisdrawing.ModelSpace.AddText(sXX, poPt1, dTextSize)
+                oText = Thisdrawing.ModelSpace.AddText(sCoords, poPt1, dTextSize)
                 oText.Update()
                 bString = False
                 poPt2(0) = fN
                 poPt2(1) = fE
                 poPt2(2) = 0
-                EzDrawObj.gEz_NewLine(poTx, poPt2, 0, "", "")
+                EzDrawObj.gEz_NewLine(poLast, poPt2, 0, "", "")
             End If
             ' Closes the last parcel back to its first point.
-            EzDrawObj.gEz_NewLine(poTx, poTxt, 0, "", "")
+            EzDrawObj.gEz_NewLine(poLast, poFirst, 0, "", "")
             ' The last parcel has no following point to subtract, so the sums are divided
             ' directly.
-            poCt(0) = fNT / iLSL
-            poCt(1) = fET / iLSL
-            oText = Thisdrawing.ModelSpace.AddText(sGS, poCt, dTextSize)
+            poCt(0) = fNT / iPtNum
+            poCt(1) = fET / iPtNum
+            oText = Thisdrawing.ModelSpace.AddText(sCurParcel, poCt, dTextSize)
         End If
 
     End Sub
